@@ -144,8 +144,7 @@ Partial Class Laundry_YrlyUnifromReqGenerator
                 Exit Sub
             End If
             objReqHrHodhdrDto.ReferenceDate = ReqDate
-            ' Single quotes are doubled before storing, so "O'Neil" is passed as "O''Neil".
-            objReqHrHodhdrDto.Remarks = txtRemark.Value.Trim.Replace("'", "''")
+            objReqHrHodhdrDto.Remarks = txtRemark.Value.Trim
             objReqHrHodhdrDto.UserCode = CStr(Session("UserCode"))
             objReqHrHodhdrDto.WhetherHRorHOD = cmbType.Value
             objReqHrHodhdrDto.UsercodeHRorHOD = HidReqById.Value.Trim

@@ -10,6 +10,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
 Public Class laundry_yrlyunifromreqgenerator_aspx
     Inherits Global.Laundry_YrlyUnifromReqGenerator
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
@@ -136,7 +137,7 @@ Public Class laundry_yrlyunifromreqgenerator_aspx
         UpdateProgess1 = progress
         progress.ProgressTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control7))
         progress.ID = "UpdateProgess1"
-        DirectCast(progress, IAttributeAccessor).SetAttribute("style", "top:-56px")
+        If TypeOf progress Is IAttributeAccessor Then DirectCast(progress, IAttributeAccessor).SetAttribute("style", "top:-56px")
         Return progress
     End Function
 
@@ -518,7 +519,7 @@ Public Class laundry_yrlyunifromreqgenerator_aspx
         UpdatePanel1 = panel
         panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control8))
         panel.ID = "UpdatePanel1"
-        DirectCast(panel, IAttributeAccessor).SetAttribute("style", "height:100%;")
+        If TypeOf panel Is IAttributeAccessor Then DirectCast(panel, IAttributeAccessor).SetAttribute("style", "height:100%;")
         Return panel
     End Function
 
