@@ -73,4 +73,17 @@ Public Class PageTests
         Assert.Null(Browser.Scalar("SELECT REQ_ID FROM LL_UNIFORM_REQ_HRHOD_HDR WHERE REMARKS = @value", remark))
     End Sub
 
+    <Fact>
+    Public Sub LookupAnswersEachListByTerm()
+        Dim browser As New Browser
+        browser.SignIn("U100")
+        For Each lookup In {({"employee&term=riya", "[{""id"":""E005"",""value"":""Priya Menon"",""label"":""Priya Menon (E005)""}]"}),
+                            ({"department&term=ursi", "[{""id"":""NUR"",""value"":""Nursing"",""label"":""Nursing (NUR)""}]"}),
+                            ({"item&term=coat", "[{""id"":""U03"",""value"":""Lab Coat"",""label"":""Lab Coat (U03)""}]"}),
+                            ({"item&term=x'y", "[]"})}
+            browser.Get("/Laundry/UniformLookup.ashx?list=" & lookup(0))
+            Assert.Equal(lookup(1), browser.Html)
+        Next
+    End Sub
+
 End Class

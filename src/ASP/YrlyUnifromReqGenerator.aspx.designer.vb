@@ -91,6 +91,9 @@ Public Class laundry_yrlyunifromreqgenerator_aspx
         parameterContainer.Controls(2).RenderControl(__w)
         parameterContainer.Controls(3).RenderControl(__w)
         __w.Write(vbCrLf &
+            "    <script type=""text/javascript"" src=""../javascript/jquery/jquery.min.js""></script>" & vbCrLf &
+            "    <script type=""text/javascript"" src=""../javascript/jquery-ui/jquery-ui.min.js""></script>" & vbCrLf &
+            "    <script type=""text/javascript"" src=""../Scripts/Laundry.js""></script>" & vbCrLf &
             "    <script type=""text/javascript"">" & vbCrLf &
             "        function AddRow() {" & vbCrLf &
             "            if ($('#cmdSave').val() == ""Update"")" & vbCrLf &
