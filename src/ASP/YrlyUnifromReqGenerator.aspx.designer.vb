@@ -507,7 +507,7 @@ Public Class laundry_yrlyunifromreqgenerator_aspx
             "                            "))
         rpt = __BuildControlRptrequestGenerator()
         parser.AddParsedSubObject(rpt)
-        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    </div>" & vbCrLf & vbCrLf & "                      "))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        </td>" & vbCrLf & "                    </tr>" & vbCrLf & "                </table>" & vbCrLf & "                    </div>" & vbCrLf & vbCrLf & "                      "))
         bottomDiv = __BuildControlDivBottomSave()
         parser.AddParsedSubObject(bottomDiv)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "               " & vbCrLf & "                "))
