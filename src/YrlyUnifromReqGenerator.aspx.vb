@@ -115,7 +115,6 @@ Partial Class Laundry_YrlyUnifromReqGenerator
             Dim objReqHrHoddtlDtoList As New List(Of LLuniformRequestHRHODdtlDto)
             Dim objDomain As New Cylaza.Mediware.CAS.Domain.LaundryBLL()
             Dim objfunc As New GenFunction
-            Dim dtItemCode As New DataTable
             Dim ReqDate As DateTime
 
             If txtRefDate.Value.Trim.Length <= 0 Then
@@ -181,7 +180,7 @@ Partial Class Laundry_YrlyUnifromReqGenerator
             ' The button is disabled only after all validation passes, just before the save call.
             RunScript("$('#cmdSave').attr('disabled', 'disabled');")
 
-            Dim result As Object = objDomain.SaveLLuniformRequestHRHOD(objReqHrHodhdrDto)
+            Dim result As Boolean = objDomain.SaveLLuniformRequestHRHOD(objReqHrHodhdrDto)
 
             If result = True Then
 
