@@ -446,10 +446,7 @@ Public Class laundry_yrlyunifromreqgenerator_aspx
         label.ID = "LBLmsg"
         label.Visible = False
         label.ForeColor = Color.Green
-        Dim font As FontInfo = label.Font
-        Dim size As New Unit(12.0R, UnitType.Point)
-        Dim fontSize As New FontUnit(size)
-        font.Size = fontSize
+        label.Font.Size = New FontUnit(New Unit(12.0R, UnitType.Point))
         label.Text = ""
         Return label
     End Function
